@@ -71,6 +71,7 @@ Public Class Form1
             ' ----- buttons -----
             btn_Connect.Enabled = False
             btn_Disconnect.Enabled = True
+            PollingThreadStart()
         Else
             ' ----- buttons -----
             btn_Connect.Enabled = True
