@@ -82,6 +82,9 @@ Public Class ProgramTests
 
         f.txt_ComPort.Text = "4"
         Assert.Contains("FFF00123" & vbCr & "BBB00042" & vbCr, Received(4))
+        f.cmb_ComSpeed.Text = "19200"
+        sent = Received(4)
+        Assert.NotEqual(sent, Received(4))
         f.Close()
     End Sub
 End Class
